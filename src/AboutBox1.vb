@@ -1,0 +1,10 @@
+Public Class AboutBox1
+
+    Private Sub AboutBox1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        LabelProductName.Text = My.Application.Info.ProductName
+        LabelVersion.Text = "Različica " & My.Application.Info.Version.ToString
+        LabelCopyright.Text = My.Application.Info.Copyright
+        LabelCompanyName.Text = My.Application.Info.CompanyName
+        LabelDescription.Text = My.Application.Info.Description
+    End Sub
+End Class
