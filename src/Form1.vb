@@ -11,10 +11,10 @@ Public Class Form1
         My.Settings.GSI_16 = Gsi16.Checked
         My.Settings.Default_ASCII_Extension = DefaultExt.Text
         ' Only saves a folder once a file has been picked. The folder is the path up to the last
-        ' backslash.
+        ' directory separator.
         If String.Compare(OpenFileDialog1.FileName, "") > 0 Then
             Dim sFolder As String = OpenFileDialog1.FileName
-            Dim iPosition As Integer = sFolder.LastIndexOf("\")
+            Dim iPosition As Integer = sFolder.LastIndexOf(Path.DirectorySeparatorChar)
             My.Settings.Folder = sFolder.Substring(0, iPosition)
         End If
         Me.Close()
@@ -78,11 +78,12 @@ Public Class Form1
         Dim Tokens() As String
         Dim pattern As String
         Dim re As Regex
+        Dim OutputF As IO.StreamWriter = Nothing
         Try
 
             FileOpen(1, InputFile.Text, OpenMode.Input)
             ' False overwrites an existing output file.
-            Dim OutputF As New IO.StreamWriter(OutputFile.Text, False)
+            OutputF = New IO.StreamWriter(OutputFile.Text, False)
 
             pattern = "\s+"
             re = New Regex(pattern)
@@ -112,13 +113,17 @@ Public Class Form1
                 OutputF.WriteLine("*11" & nizGSI & "+" & nizST & " 81...0+" & nizY & " 82...0+" & nizX & " 83...0+" & nizH & " ")
             Loop
             MsgBox("Pretvorjeno " & StevecVrstic.ToString & " točk.", MsgBoxStyle.Information, "GSI-16")
-            FileClose(1)
-            OutputF.Flush()
-            OutputF.Close()
         Catch ex As System.IO.IOException
             MsgBox("Prišlo je do IO napake." & vbCrLf & vbCrLf & "Sporočilo: '" & ex.Message & "'", MsgBoxStyle.Critical, "Napaka")
         Catch ex As System.Exception
             MsgBox("Prišlo je do druge napake." & vbCrLf & vbCrLf & "Sporočilo: '" & ex.Message & "'", MsgBoxStyle.Critical, "Napaka")
+        Finally
+            ' Both files are closed whether the conversion succeeded or failed.
+            FileClose(1)
+            If OutputF IsNot Nothing Then
+                OutputF.Flush()
+                OutputF.Close()
+            End If
         End Try
 
     End Sub
@@ -183,6 +188,7 @@ Public Class Form1
         Gsi16.Checked = My.Settings.GSI_16
         Gsi8.Checked = Not My.Settings.GSI_16
         DefaultExt.Text = My.Settings.Default_ASCII_Extension
+        OpenFileDialog1.InitialDirectory = My.Settings.Folder
         If My.Settings.First_Run Then
             Dialog1.ShowDialog()
         End If

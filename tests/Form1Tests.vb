@@ -56,14 +56,16 @@ Public Class Form1Tests
     End Function
 
     <Fact>
-    Public Sub Start_RestoresSavedChoices()
+    Public Sub Start_RestoresSavedChoicesAndFolder()
         Settings.Conversion_Type = False
         Settings.GSI_16 = False
         Settings.Default_ASCII_Extension = "koo"
+        Settings.Folder = Path.GetTempPath()
         Using f = NewForm()
             Assert.True(Find(Of RadioButton)(f, "Ascii2Gsi").Checked)
             Assert.True(Find(Of RadioButton)(f, "Gsi8").Checked)
             Assert.Equal(1, Find(Of ComboBox)(f, "DefaultExt").SelectedIndex)
+            Assert.Equal(Path.GetTempPath(), f.OpenFileDialog1.InitialDirectory)
         End Using
     End Sub
 
@@ -84,6 +86,17 @@ Public Class Form1Tests
         Assert.Equal({"*110001+0000000000000001 81...0+0000000512345678 82...0+0000000098765432 83...0+0000000000301500 ",
                       "*110002+00000000000000A7 81...0+0000000512000000 82...0+0000000098000100 83...0+0000000000300250 "},
                      File.ReadAllLines(input & ".gsi"))
+    End Sub
+
+    <Fact>
+    Public Sub AsciiToGsi_ErrorClosesFilesForTheNextConversion()
+        Dim input As String = TempFile("1 512345.678 98765.432" & vbCrLf)
+        Using f = NewForm()
+            Assert.Equal("Napaka", Convert(f, True, input, input & ".gsi"))
+            File.WriteAllText(input, "1 512345.678 98765.432 301.5" & vbCrLf)
+            Assert.Equal("GSI-16", Convert(f, True, input, input & ".gsi"))
+        End Using
+        Assert.Single(File.ReadAllLines(input & ".gsi"))
     End Sub
 
     <Fact>
@@ -139,14 +152,17 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Exit_SavesChoicesAndClosesForm()
+    Public Sub Exit_SavesChoicesAndFolderAndClosesForm()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "meritve")
         Using f = NewForm()
             Find(Of RadioButton)(f, "Ascii2Gsi").Checked = True
             Find(Of ComboBox)(f, "DefaultExt").SelectedIndex = 2
+            f.OpenFileDialog1.FileName = Path.Combine(folder, "tocke.gsi")
             Find(Of Button)(f, "doExit").PerformClick()
             Assert.True(f.IsDisposed)
         End Using
         Assert.False(Settings.Conversion_Type)
         Assert.Equal("toc", Settings.Default_ASCII_Extension)
+        Assert.Equal(folder, Settings.Folder)
     End Sub
 End Class
