@@ -90,27 +90,30 @@ Public Class Form1
 
             Do While Not EOF(1)
                 Line = LineInput(1)
+                If Trim(Line) = "" Then Continue Do
                 StevecVrstic = StevecVrstic + 1
-                ' Runs of whitespace become one "$" before splitting, so tabs and multiple spaces
-                ' both separate fields. Tokens 0 to 3 are point number, easting, northing and
-                ' height.
-                Tokens = Split(re.Replace(Line, "$"), "$")
+                ' The line is trimmed and runs of whitespace become one "$" before splitting, so
+                ' tabs, multiple spaces and right-aligned columns all separate fields. Tokens 0 to
+                ' 3 are point number, easting, northing and height.
+                Tokens = Split(re.Replace(Trim(Line), "$"), "$")
                 nizGSI = (StevecVrstic).ToString
                 nizST = Tokens(0)
-                ' Metres become whole millimetres; 512345.678 is written as 512345678.
-                nizY = Format((Val(Tokens(1)) * 1000), "0")
-                nizX = Format((Val(Tokens(2)) * 1000), "0")
-                nizH = Format((Val(Tokens(3)) * 1000), "0")
+                ' Metres become whole millimetres with their sign; 512345.678 is written as
+                ' +512345678 and -1.5 as -1500.
+                nizY = Format((Val(Tokens(1)) * 1000), "+0;-0")
+                nizX = Format((Val(Tokens(2)) * 1000), "+0;-0")
+                nizH = Format((Val(Tokens(3)) * 1000), "+0;-0")
                 nizGSI = "0000".Substring(0, 4 - nizGSI.Length) & nizGSI
-                ' Substring throws when a field exceeds 16 characters, or the counter exceeds 4
-                ' digits after 9999 lines. The general handler then reports the error.
+                ' Substring throws when a field exceeds 16 characters after its sign, or the counter
+                ' exceeds 4 digits after 9999 lines. The general handler then reports the error.
+                ' The zeros go between the sign and the digits.
                 nizST = "0000000000000000".Substring(0, 16 - nizST.Length) & nizST
-                nizY = "0000000000000000".Substring(0, 16 - nizY.Length) & nizY
-                nizX = "0000000000000000".Substring(0, 16 - nizX.Length) & nizX
-                nizH = "0000000000000000".Substring(0, 16 - nizH.Length) & nizH
+                nizY = nizY.Substring(0, 1) & "0000000000000000".Substring(0, 17 - nizY.Length) & nizY.Substring(1)
+                nizX = nizX.Substring(0, 1) & "0000000000000000".Substring(0, 17 - nizX.Length) & nizX.Substring(1)
+                nizH = nizH.Substring(0, 1) & "0000000000000000".Substring(0, 17 - nizH.Length) & nizH.Substring(1)
                 ' Easting goes to word 81 and northing to 82. CreateAscii writes 81 before 82, so
                 ' a round trip keeps the column order.
-                OutputF.WriteLine("*11" & nizGSI & "+" & nizST & " 81...0+" & nizY & " 82...0+" & nizX & " 83...0+" & nizH & " ")
+                OutputF.WriteLine("*11" & nizGSI & "+" & nizST & " 81...0" & nizY & " 82...0" & nizX & " 83...0" & nizH & " ")
             Loop
             MsgBox("Pretvorjeno " & StevecVrstic.ToString & " točk.", MsgBoxStyle.Information, "GSI-16")
         Catch ex As System.IO.IOException
@@ -138,47 +141,58 @@ Public Class Form1
         Dim X As Double
         Dim H As Double
 
-        FileOpen(1, InputFile.Text, OpenMode.Input)
-        Dim OutputF As New IO.StreamWriter(OutputFile.Text, False)
+        Dim OutputF As IO.StreamWriter = Nothing
+        Try
+            FileOpen(1, InputFile.Text, OpenMode.Input)
+            OutputF = New IO.StreamWriter(OutputFile.Text, False)
 
-        Do While Not EOF(1)
-            vrstica = LineInput(1)
-            StevecVrstic = StevecVrstic + 1
+            Do While Not EOF(1)
+                vrstica = LineInput(1)
+                If Trim(vrstica) = "" Then Continue Do
+                StevecVrstic = StevecVrstic + 1
 
-            ' A leading "*" marks a 16-character record. Removing it lets the first word start
-            ' with "11".
-            If Mid(vrstica, 1, 1) = "*" Then
-                vrstica = Mid(vrstica, 2, Len(vrstica) - 1)
+                ' A leading "*" marks a 16-character record. Removing it lets the first word start
+                ' with "11".
+                If Mid(vrstica, 1, 1) = "*" Then
+                    vrstica = Mid(vrstica, 2, Len(vrstica) - 1)
+                End If
+                Dim tokens() As String = Split(vrstica, " ")
+                For Each tocka In tokens
+                    Select Case Mid(tocka, 1, 2)
+                        Case "11"
+                            ' Skips "11", the four-digit block number and the sign, seven characters
+                            ' in all. TrimStart then removes the zero padding, so an id of only zeros
+                            ' becomes empty.
+                            tocka = Mid(tocka, 8, Len(tocka) - 7)
+                            besedilo = tocka.TrimStart("0"c)
+                        Case "81"
+                            ' Position 7 is the sign, so Val reads it together with the digits.
+                            tocka = Mid(tocka, 7, Len(tocka) - 6)
+                            X = Val(tocka) / 1000
+                        Case "82"
+                            tocka = Mid(tocka, 7, Len(tocka) - 6)
+                            Y = Val(tocka) / 1000
+                        Case "83"
+                            tocka = Mid(tocka, 7, Len(tocka) - 6)
+                            H = Val(tocka) / 1000
+                    End Select
+                Next tocka
+                ' A value missing from a line keeps the value from the previous line.
+                OutputF.WriteLine(besedilo & "   " & Format(X, "0.000") & "   " & Format(Y, "0.000") & "   " & Format(H, "0.000"))
+
+            Loop
+            MsgBox("Pretvorjeno " & StevecVrstic.ToString & " točk.", MsgBoxStyle.Information, "GSI-16")
+        Catch ex As System.IO.IOException
+            MsgBox("Prišlo je do IO napake." & vbCrLf & vbCrLf & "Sporočilo: '" & ex.Message & "'", MsgBoxStyle.Critical, "Napaka")
+        Catch ex As System.Exception
+            MsgBox("Prišlo je do druge napake." & vbCrLf & vbCrLf & "Sporočilo: '" & ex.Message & "'", MsgBoxStyle.Critical, "Napaka")
+        Finally
+            FileClose(1)
+            If OutputF IsNot Nothing Then
+                OutputF.Flush()
+                OutputF.Close()
             End If
-            Dim tokens() As String = Split(vrstica, " ")
-            For Each tocka In tokens
-                Select Case Mid(tocka, 1, 2)
-                    Case "11"
-                        ' Skips "11", the four-digit block number and the sign, seven characters
-                        ' in all. TrimStart then removes the zero padding, so an id of only zeros
-                        ' becomes empty.
-                        tocka = Mid(tocka, 8, Len(tocka) - 7)
-                        besedilo = tocka.TrimStart("0"c)
-                    Case "81"
-                        ' Position 7 is the sign, so Val reads it together with the digits.
-                        tocka = Mid(tocka, 7, Len(tocka) - 6)
-                        X = Val(tocka) / 1000
-                    Case "82"
-                        tocka = Mid(tocka, 7, Len(tocka) - 6)
-                        Y = Val(tocka) / 1000
-                    Case "83"
-                        tocka = Mid(tocka, 7, Len(tocka) - 6)
-                        H = Val(tocka) / 1000
-                End Select
-            Next tocka
-            ' A value missing from a line keeps the value from the previous line.
-            OutputF.WriteLine(besedilo & "   " & Format(X, "0.000") & "   " & Format(Y, "0.000") & "   " & Format(H, "0.000"))
-
-        Loop
-        MsgBox("Pretvorjeno " & StevecVrstic.ToString & " točk.", MsgBoxStyle.Information, "GSI-16")
-        FileClose(1)
-        OutputF.Flush()
-        OutputF.Close()
+        End Try
 
     End Sub
 

@@ -79,12 +79,12 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub AsciiToGsi_WritesGsi16Records()
-        Dim input As String = TempFile("1 512345.678 98765.432 301.5" & vbCrLf & "A7" & vbTab & "512000  98000.1" & vbTab & "300.25" & vbCrLf)
+        Dim input As String = TempFile("1 512345.678 98765.432 301.5" & vbCrLf & vbCrLf & "   A7" & vbTab & "-1.5  98000.1" & vbTab & "300.25" & vbCrLf)
         Using f = NewForm()
             Assert.Equal("GSI-16", Convert(f, True, input, input & ".gsi"))
         End Using
         Assert.Equal({"*110001+0000000000000001 81...0+0000000512345678 82...0+0000000098765432 83...0+0000000000301500 ",
-                      "*110002+00000000000000A7 81...0+0000000512000000 82...0+0000000098000100 83...0+0000000000300250 "},
+                      "*110002+00000000000000A7 81...0-0000000000001500 82...0+0000000098000100 83...0+0000000000300250 "},
                      File.ReadAllLines(input & ".gsi"))
     End Sub
 
@@ -101,9 +101,10 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub GsiToAscii_WritesPointLines()
-        Dim input As String = TempFile("*110001+0000000000000001 81...0+0000000512345678 82...0+0000000098765432 83...0+0000000000301500 " & vbCrLf &
+        Dim input As String = TempFile("*110001+0000000000000001 81...0+0000000512345678 82...0+0000000098765432 83...0+0000000000301500 " & vbCrLf & vbCrLf &
                                        "*110002+00000000000000A7 81...0-0000000000001500 82...0+0000000098000100 83...0+0000000000000000 " & vbCrLf)
         Using f = NewForm()
+            Assert.Equal("Napaka", Convert(f, False, input, Path.Combine(input & ".mapa", "tocke.txt")))
             Assert.Equal("GSI-16", Convert(f, False, input, input & ".txt"))
         End Using
         Assert.Equal({"1   512345.678   98765.432   301.500", "A7   -1.500   98000.100   0.000"}, File.ReadAllLines(input & ".txt"))
