@@ -89,13 +89,13 @@ Public Class Form1
             re = New Regex(pattern)
 
             Do While Not EOF(1)
-                Line = LineInput(1)
-                If Trim(Line) = "" Then Continue Do
+                Line = Trim(LineInput(1))
+                If Line = "" Then Continue Do
                 StevecVrstic = StevecVrstic + 1
-                ' The line is trimmed and runs of whitespace become one "$" before splitting, so
-                ' tabs, multiple spaces and right-aligned columns all separate fields. Tokens 0 to
-                ' 3 are point number, easting, northing and height.
-                Tokens = Split(re.Replace(Trim(Line), "$"), "$")
+                ' The line was trimmed when read, and runs of whitespace become one "$" before
+                ' splitting, so tabs, multiple spaces and right-aligned columns all separate fields.
+                ' Tokens 0 to 3 are point number, easting, northing and height.
+                Tokens = Split(re.Replace(Line, "$"), "$")
                 nizGSI = (StevecVrstic).ToString
                 nizST = Tokens(0)
                 ' Metres become whole millimetres with their sign; 512345.678 is written as
