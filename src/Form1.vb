@@ -168,17 +168,17 @@ Public Class Form1
                         Case "81"
                             ' Position 7 is the sign, so Val reads it together with the digits.
                             tocka = Mid(tocka, 7, Len(tocka) - 6)
-                            X = Val(tocka) / 1000
+                            Y = Val(tocka) / 1000
                         Case "82"
                             tocka = Mid(tocka, 7, Len(tocka) - 6)
-                            Y = Val(tocka) / 1000
+                            X = Val(tocka) / 1000
                         Case "83"
                             tocka = Mid(tocka, 7, Len(tocka) - 6)
                             H = Val(tocka) / 1000
                     End Select
                 Next tocka
                 ' A value missing from a line keeps the value from the previous line.
-                OutputF.WriteLine(besedilo & "   " & Format(X, "0.000") & "   " & Format(Y, "0.000") & "   " & Format(H, "0.000"))
+                OutputF.WriteLine(besedilo & "   " & Format(Y, "0.000") & "   " & Format(X, "0.000") & "   " & Format(H, "0.000"))
 
             Loop
             MsgBox("Pretvorjeno " & StevecVrstic.ToString & " točk.", MsgBoxStyle.Information, "GSI-16")
