@@ -35,8 +35,7 @@ Public Class Form1
             ' maps to filters 1 to 3.
             OpenFileDialog1.FilterIndex = DefaultExt.SelectedIndex + 1
         End If
-        Dim rezultat As DialogResult = OpenFileDialog1.ShowDialog
-        If rezultat = DialogResult.OK Then
+        If OpenFileDialog1.ShowDialog = DialogResult.OK Then
             InputFile.Text = OpenFileDialog1.FileName
             If Gsi2Ascii.Checked Then
                 OutputFile.Text = System.IO.Path.ChangeExtension(InputFile.Text, DefaultExt.Text)
@@ -76,7 +75,6 @@ Public Class Form1
 
         Dim Line As String
         Dim Tokens() As String
-        Dim pattern As String
         Dim re As Regex
         Dim OutputF As IO.StreamWriter = Nothing
         Try
@@ -85,8 +83,7 @@ Public Class Form1
             ' False overwrites an existing output file.
             OutputF = New IO.StreamWriter(OutputFile.Text, False)
 
-            pattern = "\s+"
-            re = New Regex(pattern)
+            re = New Regex("\s+")
 
             Do While Not EOF(1)
                 Line = Trim(LineInput(1))
@@ -96,13 +93,13 @@ Public Class Form1
                 ' splitting, so tabs, multiple spaces and right-aligned columns all separate fields.
                 ' Tokens 0 to 3 are point number, easting, northing and height.
                 Tokens = Split(re.Replace(Line, "$"), "$")
-                nizGSI = (StevecVrstic).ToString
+                nizGSI = StevecVrstic.ToString
                 nizST = Tokens(0)
                 ' Metres become whole millimetres with their sign; 512345.678 is written as
                 ' +512345678 and -1.5 as -1500.
-                nizY = Format((Val(Tokens(1)) * 1000), "+0;-0")
-                nizX = Format((Val(Tokens(2)) * 1000), "+0;-0")
-                nizH = Format((Val(Tokens(3)) * 1000), "+0;-0")
+                nizY = Format(Val(Tokens(1)) * 1000, "+0;-0")
+                nizX = Format(Val(Tokens(2)) * 1000, "+0;-0")
+                nizH = Format(Val(Tokens(3)) * 1000, "+0;-0")
                 nizGSI = "0000".Substring(0, 4 - nizGSI.Length) & nizGSI
                 ' Substring throws when a field exceeds 16 characters after its sign, or the counter
                 ' exceeds 4 digits after 9999 lines. The general handler then reports the error.
